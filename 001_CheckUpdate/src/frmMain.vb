@@ -125,7 +125,7 @@ Public Class frmMain
         AddHandler client.DownloadFileCompleted, AddressOf DownloadFileCallback2
         AddHandler client.DownloadProgressChanged, AddressOf DownloadProgressCallback
         Dim uriString As New Uri("http://www.LormeLio.com/Update/" + sAppName)
-        client.DownloadFileAsync(uriString, "update\" + sAppName)
+        client.DownloadFileAsync(uriString, "Update\" + sAppName)
     End Sub
 
     Public Sub DownloadFileCallback2(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
