@@ -6,20 +6,28 @@ Imports System.Threading
 ''' <summary>
 ''' Runs a test's form code on one UI thread, as a program has (Mono's WinForms marshals
 ''' asynchronous completions to the thread that made its first synchronization context), in a
-''' folder of the test's own, and answers each message box the forms show with Answer, keeping
-''' its text in Messages.
+''' folder of the test's own; acts on the dialogs that the test awaits, and answers each message
+''' box with Answer, keeping its text in Messages.
 ''' </summary>
 Public Class Ui
     Public Shared Messages As New List(Of String)
     Public Shared Answer As DialogResult
     Private Shared uiThread As Thread
     Private Shared ReadOnly work As New Concurrent.BlockingCollection(Of Action)
+    Private Shared ReadOnly dialogActions As New Dictionary(Of Type, Action(Of Form))
 
     Public Shared Function NewFolder() As String
         Dim sFolder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)
         Directory.CreateDirectory(sFolder)
         Return sFolder
     End Function
+
+    ''' <summary>
+    ''' Acts once on the next form of type T that is shown during the next Run, such as a dialog.
+    ''' </summary>
+    Public Shared Sub OnDialog(Of T As Form)(ByVal action As Action(Of T))
+        dialogActions(GetType(T)) = Sub(form) action(CType(form, T))
+    End Sub
 
     Public Shared Sub Run(ByVal sFolder As String, ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK)
         Messages = New List(Of String)
@@ -38,6 +46,7 @@ Public Class Ui
                      Catch ex As Exception
                          failure = ex
                      End Try
+                     dialogActions.Clear()
                      done.Set()
                  End Sub)
         done.WaitOne()
@@ -47,7 +56,7 @@ Public Class Ui
     Private Shared Sub RunUiThread()
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
         Dim watcher As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler watcher.Tick, AddressOf AnswerMessageBoxes
+        AddHandler watcher.Tick, AddressOf WatchForms
         watcher.Start()
         For Each action As Action In work.GetConsumingEnumerable()
             action()
@@ -65,9 +74,13 @@ Public Class Ui
         End While
     End Sub
 
-    Private Shared Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+    Private Shared Sub WatchForms(ByVal sender As Object, ByVal e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList
-            If form.GetType.Name = "MessageBoxForm" Then
+            Dim action As Action(Of Form) = Nothing
+            If form.Visible AndAlso dialogActions.TryGetValue(form.GetType, action) Then
+                dialogActions.Remove(form.GetType)
+                action(form)
+            ElseIf form.GetType.Name = "MessageBoxForm" Then
                 Messages.Add(CStr(form.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)))
                 form.DialogResult = Answer
             End If

@@ -20,7 +20,7 @@ Public Class frmOldItem
 
         ' The path is relative to the current working directory. If the ItemFiles folder is
         ' missing, Save throws, a message is shown and the tree is left unchanged.
-        If IO.File.Exists("ItemFiles\ToDoDeleted.xml") = False Then
+        If IO.File.Exists(IO.Path.GetFullPath("ItemFiles\ToDoDeleted.xml")) = False Then
             Try
                 myXmlDoc.AppendChild(myXmlDoc.CreateXmlDeclaration("1.0", "UTF-8", Nothing))
                 myXmlDoc.AppendChild(myXmlDoc.CreateElement("root"))
