@@ -3,5 +3,6 @@
 set -e
 cd "$(dirname "$0")"
 dotnet build tests/Tests.vbproj
-export MONO_IOMAP=all
+# mono-webkit.dll, the stand-in browser engine, is beside Tests.dll
+export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
 xvfb-run -a mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Debug/net48/Tests.dll

@@ -21,9 +21,22 @@ Public Class LormeLioTests
         Directory.CreateDirectory(Path.Combine(sFolder, "ItemFiles"))
         File.WriteAllText(Path.Combine(sFolder, "ItemFiles", "XMLToDo.xml"), sToDo)
         If sDeleted IsNot Nothing Then File.WriteAllText(Path.Combine(sFolder, "ItemFiles", "ToDoDeleted.xml"), sDeleted)
-        LormeLio.My.MySettings.Default.Reset()
+        SetDefaultSettings()
         Return sFolder
     End Function
+
+    ''' <summary>
+    ''' Sets the user settings to their defaults (Mono's Reset keeps the saved values).
+    ''' </summary>
+    Public Shared Sub SetDefaultSettings()
+        With LormeLio.My.MySettings.Default
+            For Each setting As Configuration.SettingsProperty In .Properties
+                If setting.Attributes.ContainsKey(GetType(Configuration.UserScopedSettingAttribute)) Then
+                    .Item(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+                End If
+            Next
+        End With
+    End Sub
 
     Public Shared Function Items(ByVal sFolder As String, ByVal sFile As String) As XmlDocument
         Dim doc As New XmlDocument
@@ -78,7 +91,7 @@ Public Class LormeLioTests
     <Fact>
     Public Sub AMissingItemFileIsCreatedEmpty()
         Dim sFolder As String = Ui.NewFolder()
-        LormeLio.My.MySettings.Default.Reset()
+        SetDefaultSettings()
         WithMainForm(sFolder, Sub(frm) Assert.Empty(frm.tvMain.Nodes))
         Assert.Equal("root", Items(sFolder, "XMLToDo.xml").DocumentElement.Name)
     End Sub
@@ -98,13 +111,14 @@ Public Class LormeLioTests
     <Fact>
     Public Sub DeletedItemsListsThemAndShowsTheSelectedOne()
         Dim sFolder As String = ProgramFolder("<root/>", TwoItems)
-        Dim sRoot As String = "", sInfo As String = "", highColor As Color
+        Dim sRoot As String = "", sInfo As String = "", highColor As Color, sContent As String = ""
         Ui.OnDialog(Of frmOldItem)(Sub(frm)
                                        sRoot = frm.tvMain.Nodes(0).Text
                                        frm.tvMain.SelectedNode = frm.tvMain.Nodes(0).Nodes(0)
                                        sInfo = frm.txtInfo.Text
                                        frm.txtInfo.Select(frm.txtInfo.Text.IndexOf("重要性：高"), 1)
                                        highColor = frm.txtInfo.SelectionColor
+                                       sContent = frm.WBContent.Document.Body.InnerHtml
                                        frm.Close()
                                    End Sub)
         WithMainForm(sFolder, Sub(frm) frm.mnuOldItem.PerformClick())
@@ -114,6 +128,7 @@ Public Class LormeLioTests
         Assert.Contains("提醒时间：2026-03-08 10:00:00", sInfo)
         Assert.Contains("重要性：高", sInfo)
         Assert.Equal(Color.Blue.ToArgb, highColor.ToArgb)
+        Assert.Equal("<b>菜单</b>", sContent)
     End Sub
 
     <Fact>

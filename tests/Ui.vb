@@ -74,12 +74,16 @@ Public Class Ui
         End While
     End Sub
 
+    Private Shared Function Shown(ByVal form As Form) As Boolean
+        Return CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+    End Function
+
     Private Shared Sub WatchForms(ByVal sender As Object, ByVal e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList
             Dim action As Action(Of Form) = Nothing
-            If form.Visible AndAlso dialogActions.TryGetValue(form.GetType, action) Then
+            If Shown(form) AndAlso dialogActions.TryGetValue(form.GetType, action) Then
                 dialogActions.Remove(form.GetType)
-                action(form)
+                form.BeginInvoke(action, form)
             ElseIf form.GetType.Name = "MessageBoxForm" Then
                 Messages.Add(CStr(form.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)))
                 form.DialogResult = Answer
