@@ -362,7 +362,7 @@ Namespace Mono.WebKit
         Public Property Disabled As Boolean Implements IElement.Disabled
         Public ReadOnly Property ContentStream As IO.Stream Implements IElement.ContentStream
 
-        Public Function AppendChild(ByVal child As IElement) As IElement Implements IElement.AppendChild
+        Public Overloads Function AppendChild(ByVal child As IElement) As IElement Implements IElement.AppendChild
             Return Nothing
         End Function
         Public Sub Blur() Implements IElement.Blur
