@@ -64,10 +64,10 @@ Public Class Ui
     End Sub
 
     ''' <summary>
-    ''' Pumps the UI thread's messages until the condition holds or ten seconds pass.
+    ''' Pumps the UI thread's messages until the condition holds or the seconds pass.
     ''' </summary>
-    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(10)
+    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 10)
+        Dim until As Date = Now.AddSeconds(seconds)
         While Not condition() AndAlso Now < until
             Application.DoEvents()
             Thread.Sleep(20)

@@ -28,6 +28,7 @@ Partial Class frmMain
         Me.mnuSettings = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
         Me.tvMain = New System.Windows.Forms.TreeView
+        Me.tmrAlert = New System.Windows.Forms.Timer(Me.components)
         Me.msMain.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -75,6 +76,11 @@ Partial Class frmMain
         Me.tvMain.Name = "tvMain"
         Me.tvMain.TabIndex = 0
         '
+        'tmrAlert
+        '
+        Me.tmrAlert.Enabled = True
+        Me.tmrAlert.Interval = 10000
+        '
         'frmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
@@ -99,5 +105,6 @@ Partial Class frmMain
     Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tvMain As System.Windows.Forms.TreeView
+    Friend WithEvents tmrAlert As System.Windows.Forms.Timer
 
 End Class

@@ -107,6 +107,30 @@ Public Class frmMain
         loadXMLForTree()
     End Sub
 
+    ''' <summary>
+    ''' Reminds once of each item whose Alert is True, whose Processed is not "true" and whose
+    ''' EndTime has come, and sets its Processed to "true". An EndTime that does not parse is
+    ''' skipped.
+    ''' </summary>
+    Private Sub tmrAlert_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrAlert.Tick
+        tmrAlert.Stop()
+        Dim toDoDoc As XmlDocument = LoadItemFile(sToDoFile)
+        For Each itemNode As XmlNode In toDoDoc.DocumentElement.SelectNodes("ToDoItem")
+            Dim alertNode As XmlNode = itemNode.SelectSingleNode("Alert")
+            Dim endNode As XmlNode = itemNode.SelectSingleNode("EndTime")
+            Dim processedNode As XmlNode = itemNode.SelectSingleNode("Processed")
+            Dim endTime As Date
+            If alertNode Is Nothing OrElse alertNode.InnerText <> "True" Then Continue For
+            If processedNode IsNot Nothing AndAlso processedNode.InnerText = "true" Then Continue For
+            If endNode Is Nothing OrElse Not Date.TryParse(endNode.InnerText, endTime) OrElse endTime > Now Then Continue For
+            If processedNode Is Nothing Then processedNode = itemNode.AppendChild(toDoDoc.CreateElement("Processed"))
+            processedNode.InnerText = "true"
+            toDoDoc.Save(sToDoFile)
+            MsgBox(itemNode.SelectSingleNode("Title").InnerText, MsgBoxStyle.Information, "桌面待办事宜提醒")
+        Next
+        tmrAlert.Start()
+    End Sub
+
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         Me.Close()
     End Sub
