@@ -21,6 +21,8 @@ Partial Class frmMain
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.msMain = New System.Windows.Forms.MenuStrip
+        Me.mnuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSystem = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuNew = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuEdit = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuDelete = New System.Windows.Forms.ToolStripMenuItem
@@ -34,10 +36,22 @@ Partial Class frmMain
         '
         'msMain
         '
-        Me.msMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuEdit, Me.mnuDelete, Me.mnuOldItem, Me.mnuSettings, Me.mnuExit})
+        Me.msMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem, Me.mnuSystem})
         Me.msMain.Location = New System.Drawing.Point(0, 0)
         Me.msMain.Name = "msMain"
         Me.msMain.TabIndex = 1
+        '
+        'mnuItem
+        '
+        Me.mnuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuEdit, Me.mnuDelete, Me.mnuOldItem})
+        Me.mnuItem.Name = "mnuItem"
+        Me.mnuItem.Text = "事项"
+        '
+        'mnuSystem
+        '
+        Me.mnuSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSettings, Me.mnuExit})
+        Me.mnuSystem.Name = "mnuSystem"
+        Me.mnuSystem.Text = "系统"
         '
         'mnuNew
         '
@@ -98,6 +112,8 @@ Partial Class frmMain
 
     End Sub
     Friend WithEvents msMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSystem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDelete As System.Windows.Forms.ToolStripMenuItem
