@@ -26,16 +26,13 @@ Public Class LormeLioTests
     End Function
 
     ''' <summary>
-    ''' Sets the user settings to their defaults (Mono's Reset keeps the saved values).
+    ''' Gives the program the user settings of a new user: no saved user settings file.
     ''' </summary>
     Public Shared Sub SetDefaultSettings()
-        With LormeLio.My.MySettings.Default
-            For Each setting As Configuration.SettingsProperty In .Properties
-                If setting.Attributes.ContainsKey(GetType(Configuration.UserScopedSettingAttribute)) Then
-                    .Item(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
-                End If
-            Next
-        End With
+        For Each sFolder As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Tests_*", SearchOption.AllDirectories)
+            File.Delete(Path.Combine(sFolder, "user.config"))
+        Next
+        LormeLio.My.MySettings.Default.Reload()
     End Sub
 
     Public Shared Function Items(ByVal sFolder As String, ByVal sFile As String) As XmlDocument
@@ -175,7 +172,36 @@ Public Class LormeLioTests
             Assert.Equal("EndTime", .ShowTimeInList)
             Assert.Equal(Color.Black.ToArgb, .ListBackColor.ToArgb)
             Assert.Equal(Color.White.ToArgb, .ListForeColor.ToArgb)
+            Assert.Equal("00000000-00000000-00000000", .RegInfo)
         End With
+    End Sub
+
+    Private Shared Sub SaveOpacityOnly()
+        LormeLio.My.MySettings.Default.Opacity = 55
+        LormeLio.My.MySettings.Default.Save()
+    End Sub
+
+    Private Shared Sub ReadSettings()
+        With LormeLio.My.MySettings.Default
+            AppDomain.CurrentDomain.SetData("settings", .Opacity & "|" & .RegInfo & "|" & .ShowTimeInList & "|" & .ListBackColor.Name)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Each step runs in an application domain of its own, as in a program started anew.
+    ''' </summary>
+    Private Shared Function InNewProgram(ByVal steps As CrossAppDomainDelegate) As Object
+        Dim domain As AppDomain = AppDomain.CreateDomain(AppDomain.CurrentDomain.FriendlyName, Nothing, AppDomain.CurrentDomain.SetupInformation)
+        domain.DoCallBack(steps)
+        InNewProgram = domain.GetData("settings")
+        AppDomain.Unload(domain)
+    End Function
+
+    <Fact>
+    Public Sub SavingOneSettingKeepsTheOthersAtTheirDefaults()
+        SetDefaultSettings()
+        InNewProgram(AddressOf SaveOpacityOnly)
+        Assert.Equal("55|00000000-00000000-00000000|None|Window", InNewProgram(AddressOf ReadSettings))
     End Sub
 
     <Fact>

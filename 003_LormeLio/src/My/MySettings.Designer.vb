@@ -15,6 +15,17 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono writes a user setting that is still at its default as an empty value, which reads
+        ''' back as "" (RegInfo) or nothing at all; each one is set to its own value before saving,
+        ''' so that it is written as it is.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each setting As Global.System.Configuration.SettingsProperty In Me.Properties
+                If setting.Attributes.Contains(GetType(Global.System.Configuration.UserScopedSettingAttribute)) Then Me(setting.Name) = Me(setting.Name)
+            Next
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("00000000-00000000-00000000")> _
         Public Property RegInfo() As String
