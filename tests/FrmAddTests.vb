@@ -36,7 +36,9 @@ Public Class FrmAddTests
         Dim sFolder As String = LormeLioTests.ProgramFolder("<root/>")
         Dim startTime As New Date(2026, 5, 1, 9, 30, 0), endTime As New Date(2026, 5, 2, 10, 0, 0)
         Dim result As DialogResult, sList As String = ""
+        Dim bButtonInView As Boolean
         OpenFrmAdd(sFolder, Function(frm) frm.mnuNew, Sub(frm)
+                                                           bButtonInView = frm.GbMain.Bottom <= frm.ClientSize.Height
                                                            frm.txtTitle.Text = "开会"
                                                            frm.dtpStart.Value = startTime
                                                            frm.dtpEnd.Value = endTime
@@ -47,6 +49,7 @@ Public Class FrmAddTests
                                                            result = frm.DialogResult
                                                        End Sub, Sub(frm) sList = frm.tvMain.Nodes(0).Text)
 
+        Assert.True(bButtonInView)
         Assert.Equal(DialogResult.OK, result)
         Assert.Equal("开会", sList)
         Dim item As XmlNode = ItemNodes(sFolder).Cast(Of XmlNode).Single

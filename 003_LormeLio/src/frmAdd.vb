@@ -122,6 +122,8 @@ Public Class frmAdd
         Else
             chkSaveToWeb.Enabled = False
         End If
+        ' Lays the dialog out again for its size after scaling, which Mono applies after the first Resize.
+        frmAdd_Resize(Me, EventArgs.Empty)
     End Sub
 
     Private Sub SaveItem()
