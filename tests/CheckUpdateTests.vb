@@ -7,7 +7,7 @@ Public Class CheckUpdateTests
     Private ReadOnly sOld As String = Path.Combine(sBin, "CheckUpdate.exe")
     Private ReadOnly sNew As String = Path.Combine(sBin, "System.Resources.Extensions.dll")
 
-    Private Function StartUpdate(ByVal sFolder As String) As CheckUpdate.frmMain
+    Private Function StartUpdate() As CheckUpdate.frmMain
         Dim frm As New CheckUpdate.frmMain
         frm.Show()
         frm.btnStart.PerformClick()
@@ -26,7 +26,7 @@ Public Class CheckUpdateTests
             Dim sameTime As Date = File.GetLastWriteTime(Path.Combine(sLocal, "Same.dll"))
             Dim sLog As String = "", sSecondLog As String = ""
             Ui.Run(sLocal, Sub()
-                               Dim frm As CheckUpdate.frmMain = StartUpdate(sLocal)
+                               Dim frm As CheckUpdate.frmMain = StartUpdate()
                                sLog = frm.txtDownloadLog.Text
                                frm.txtDownloadLog.Clear()
                                frm.btnStart.PerformClick()
@@ -56,7 +56,7 @@ Public Class CheckUpdateTests
             Dim sLocal As String = Ui.NewFolder()
             File.Copy(sOld, Path.Combine(sLocal, "CheckUpdate.exe"))
             Dim sLog As String = ""
-            Ui.Run(sLocal, Sub() sLog = StartUpdate(sLocal).txtDownloadLog.Text)
+            Ui.Run(sLocal, Sub() sLog = StartUpdate().txtDownloadLog.Text)
 
             Assert.DoesNotContain("检查文件：CheckUpdate.exe", sLog)
             Assert.Equal(File.ReadAllBytes(sOld), File.ReadAllBytes(Path.Combine(sLocal, "CheckUpdate.exe")))
@@ -71,7 +71,7 @@ Public Class CheckUpdateTests
         Dim sLocal As String = Ui.NewFolder()
         Dim sLog As String = "", bEnabled As Boolean
         Ui.Run(sLocal, Sub()
-                           Dim frm As CheckUpdate.frmMain = StartUpdate(sLocal)
+                           Dim frm As CheckUpdate.frmMain = StartUpdate()
                            sLog = frm.txtDownloadLog.Text
                            bEnabled = frm.btnStart.Enabled
                        End Sub)

@@ -11,10 +11,7 @@ Public Class StandIn
     Private ReadOnly server As Process
 
     Public Sub New()
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
-        listener.Stop()
+        Dim port As Integer = FreePort()
         Dim sExe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "StandInServer.exe")
         server = Process.Start(New ProcessStartInfo("mono", """" & sExe & """ " & port & " """ & Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         server.StandardOutput.ReadLine()
@@ -25,11 +22,15 @@ Public Class StandIn
     ''' Points the clients at a port where nothing answers.
     ''' </summary>
     Public Shared Sub Unreachable()
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & FreePort())
+    End Sub
+
+    Private Shared Function FreePort() As Integer
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
-        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port)
+        FreePort = CType(listener.LocalEndpoint, IPEndPoint).Port
         listener.Stop()
-    End Sub
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         server.Kill()
