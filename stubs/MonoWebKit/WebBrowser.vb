@@ -61,7 +61,7 @@ Namespace Mono.WebKit
     ''' <summary>
     ''' Takes the calls to IWebBrowser: Load loads the empty document and Document gives it; the handlers
     ''' of its events are kept, and LoadStarted and LoadFinished raised on each load; Navigation
-    ''' does nothing, as do all other calls.
+    ''' reloads (see NavigationProxy); all other calls do nothing.
     ''' </summary>
     Public Class EngineProxy
         Inherits DoNothingProxy
@@ -100,7 +100,7 @@ Namespace Mono.WebKit
             If sName = "get_Document" Then
                 Return doc
             ElseIf sName = "get_Navigation" Then
-                Return New DoNothingProxy(GetType(INavigation)).GetTransparentProxy()
+                Return New NavigationProxy(Me).GetTransparentProxy()
             ElseIf sName = "Load" Then
                 ' The control adds its handlers after Load returns: the first load finishes later,
                 ' on the control's thread, as a real engine's loading of about:blank does.
@@ -112,6 +112,26 @@ Namespace Mono.WebKit
             ElseIf sName.StartsWith("remove_") AndAlso handlers.TryGetValue(sName.Substring(7), handler) Then
                 handlers(sName.Substring(7)) = [Delegate].Remove(handler, CType(methodCall.Args(0), [Delegate]))
             End If
+            Return MyBase.Answer(methodCall)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Takes the calls to INavigation: Reload loads the current document again, as Mono's WebBrowser.Refresh
+    ''' asks after it has dropped its Document; the other calls do nothing.
+    ''' </summary>
+    Public Class NavigationProxy
+        Inherits DoNothingProxy
+
+        Private ReadOnly engine As EngineProxy
+
+        Public Sub New(ByVal engine As EngineProxy)
+            MyBase.New(GetType(INavigation))
+            Me.engine = engine
+        End Sub
+
+        Protected Overrides Function Answer(ByVal methodCall As IMethodCallMessage) As Object
+            If methodCall.MethodName = "Reload" Then engine.Loaded()
             Return MyBase.Answer(methodCall)
         End Function
     End Class
