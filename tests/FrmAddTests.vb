@@ -86,23 +86,21 @@ Public Class FrmAddTests
     <Fact>
     Public Sub ABlankTitleIsRefusedAndNothingIsWritten()
         Dim sFolder As String = LormeLioTests.ProgramFolder("<root/>")
-        Dim bOpen As Boolean, messages As New List(Of String), savedAfterRefusal As Integer, result As DialogResult
+        Dim bOpen As Boolean, savedAfterRefusal As Integer, result As DialogResult
         OpenFrmAdd(sFolder, Function(frm) frm.mnuNew, Sub(frm)
                                                            frm.txtTitle.Text = "   "
                                                            frm.wb.Document.Body.InnerHtml = "<p>带上病历</p>"
                                                            frm.btnSave.PerformClick()
                                                            bOpen = frm.Visible
-                                                           messages.AddRange(Ui.Messages)
                                                            savedAfterRefusal = ItemNodes(sFolder).Count
                                                            frm.txtTitle.Text = "Call dentist"
                                                            frm.btnSave.PerformClick()
                                                            result = frm.DialogResult
-                                                           messages.AddRange(Ui.Messages.Skip(1))
                                                            If result <> DialogResult.OK Then frm.btnCancel.PerformClick()
                                                        End Sub)
 
         Assert.True(bOpen)
-        Assert.Equal({"标题不允许为空。"}, messages)
+        Assert.Equal({"标题不允许为空。"}, Ui.Messages)
         Assert.Equal(0, savedAfterRefusal)
         Assert.Equal(DialogResult.OK, result)
         Dim item As XmlNode = ItemNodes(sFolder).Cast(Of XmlNode).Single
