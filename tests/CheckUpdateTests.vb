@@ -1,3 +1,6 @@
+Imports System.Reflection
+Imports System.Reflection.Emit
+
 ''' <summary>
 ''' CheckUpdate's update run, from its own Start button, against the stand-in update server.
 ''' </summary>
@@ -45,6 +48,35 @@ Public Class CheckUpdateTests
             Assert.DoesNotContain("已被更新", sSecondLog)
             Assert.Contains("服务器上没有程序LormeLio.exe的新版本！", sSecondLog)
             Assert.Equal({"程序更新完成，现在要启动主程序吗？"}, Ui.Messages)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Writes an assembly of the given file version as sFile.
+    ''' </summary>
+    Private Shared Sub WriteVersion(ByVal sFile As String, ByVal sVersion As String)
+        Dim builder As AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName(Guid.NewGuid.ToString("N")), AssemblyBuilderAccess.Save, Path.GetDirectoryName(sFile))
+        builder.SetCustomAttribute(New CustomAttributeBuilder(GetType(AssemblyFileVersionAttribute).GetConstructor({GetType(String)}), {sVersion}))
+        builder.DefineDynamicModule("m", Path.GetFileName(sFile))
+        builder.DefineVersionInfoResource()
+        builder.Save(Path.GetFileName(sFile))
+    End Sub
+
+    <Fact>
+    Public Sub VersionPartsAreComparedAsNumbers()
+        Using server As New StandIn
+            WriteVersion(Path.Combine(server.Folder, "LormeLio.exe"), "1.0.100.0")
+            WriteVersion(Path.Combine(server.Folder, "Older.dll"), "1.0.99.0")
+            Dim sLocal As String = Ui.NewFolder()
+            WriteVersion(Path.Combine(sLocal, "LormeLio.exe"), "1.0.99.0")
+            WriteVersion(Path.Combine(sLocal, "Older.dll"), "1.0.100.0")
+            Dim sLog As String = ""
+            Ui.Run(sLocal, Sub() sLog = StartUpdate().txtDownloadLog.Text)
+
+            Assert.Contains("LormeLio.exe的新版本：01.00.100.00", sLog)
+            Assert.Contains("LormeLio.exe已被更新！", sLog)
+            Assert.Contains("服务器上没有程序Older.dll的新版本！", sLog)
+            Assert.Equal(File.ReadAllBytes(Path.Combine(server.Folder, "LormeLio.exe")), File.ReadAllBytes(Path.Combine(sLocal, "LormeLio.exe")))
         End Using
     End Sub
 

@@ -63,7 +63,7 @@ Public Class frmMain
                             .Append(ItemData.Rows(i).Item("Revision").ToString.PadLeft(2, "0"c))
                         End With
 
-                        If sCurrentVersion.ToString < sLatestVersion.ToString Then
+                        If New Version(sCurrentVersion.ToString) < New Version(sLatestVersion.ToString) Then
                             txtDownloadLog.AppendText(sAppName + "有新版本" + vbNewLine)
                             txtDownloadLog.AppendText(sAppName + "的现有版本：" + sCurrentVersion.ToString + vbNewLine)
                             txtDownloadLog.AppendText(sAppName + "的新版本：" + sLatestVersion.ToString + vbNewLine)
@@ -132,6 +132,7 @@ Public Class frmMain
         txtDownloadLog.AppendText("----------------------" + vbNewLine)
         txtDownloadLog.AppendText("一个文件下载完成" + vbNewLine)
         bFileDownloadCompleted = True
+        CType(sender, WebClient).Dispose()
         If Not (IsNothing(e.Error)) Then
             txtDownloadLog.AppendText(e.Error.Message + vbNewLine)
         End If
