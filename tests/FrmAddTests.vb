@@ -34,14 +34,15 @@ Public Class FrmAddTests
     <Fact>
     Public Sub SaveAndCloseAppendsTheItemAndTheListShowsIt()
         Dim sFolder As String = LormeLioTests.ProgramFolder("<root/>")
-        Dim startTime As New Date(2026, 5, 1, 9, 30, 0), endTime As New Date(2026, 5, 2, 10, 0, 0)
-        Dim result As DialogResult, sList As String = ""
+        Dim startTime As New Date(2026, 5, 1, 13, 30, 0), endTime As New Date(2026, 5, 2, 15, 0, 0)
+        Dim result As DialogResult, sList As String = "", sTimes As String = ""
         Dim bButtonInView As Boolean
         OpenFrmAdd(sFolder, Function(frm) frm.mnuNew, Sub(frm)
                                                            bButtonInView = frm.GbMain.Bottom <= frm.ClientSize.Height
                                                            frm.txtTitle.Text = "开会"
                                                            frm.dtpStart.Value = startTime
                                                            frm.dtpEnd.Value = endTime
+                                                           sTimes = frm.dtpStart.Text & "|" & frm.dtpEnd.Text
                                                            frm.radioHigh.Checked = True
                                                            frm.chkAlert.Checked = True
                                                            frm.wb.Document.Body.InnerHtml = "<p>议程</p>"
@@ -50,6 +51,7 @@ Public Class FrmAddTests
                                                        End Sub, Sub(frm) sList = frm.tvMain.Nodes(0).Text)
 
         Assert.True(bButtonInView)
+        Assert.Equal("2026-05-01 13:30:00|2026-05-02 15:00:00", sTimes)
         Assert.Equal(DialogResult.OK, result)
         Assert.Equal("开会", sList)
         Dim item As XmlNode = ItemNodes(sFolder).Cast(Of XmlNode).Single
@@ -65,7 +67,7 @@ Public Class FrmAddTests
     End Sub
 
     <Fact>
-    Public Sub SaveOnlyKeepsTheDialogOpenAndCtrlSSavesAndCloses()
+    Public Sub SaveOnlyKeepsTheDialogOpenAndCtrlSSavesTheSameItemAndCloses()
         Dim sFolder As String = LormeLioTests.ProgramFolder("<root/>")
         Dim bOpenAfterSave As Boolean, savedAfterSave As Integer, result As DialogResult
         OpenFrmAdd(sFolder, Function(frm) frm.mnuNew, Sub(frm)
@@ -73,6 +75,7 @@ Public Class FrmAddTests
                                                            frm.TsSave.PerformClick()
                                                            bOpenAfterSave = frm.Visible
                                                            savedAfterSave = ItemNodes(sFolder).Count
+                                                           frm.txtTitle.Text = "再保存"
                                                            PressCtrlS(frm)
                                                            result = frm.DialogResult
                                                        End Sub)
@@ -80,7 +83,7 @@ Public Class FrmAddTests
         Assert.True(bOpenAfterSave)
         Assert.Equal(1, savedAfterSave)
         Assert.Equal(DialogResult.OK, result)
-        Assert.Equal(2, ItemNodes(sFolder).Count)
+        Assert.Equal("再保存", ItemNodes(sFolder).Cast(Of XmlNode).Single.SelectSingleNode("Title").InnerText)
     End Sub
 
     <Fact>

@@ -141,6 +141,29 @@ Public Class LormeLioTests
         Assert.Equal(0, Items(sFolder, "ToDoDeleted.xml").DocumentElement.ChildNodes.Count)
     End Sub
 
+    <Fact>
+    Public Sub DeletedItemsWithoutTheItemFolderReportsItAndSelectingTheRootShowsNothing()
+        Dim sFolder As String = ProgramFolder("<root/>")
+        Dim failure As Exception = Nothing, sInfo As String = Nothing
+        Ui.OnDialog(Of frmOldItem)(Sub(frm)
+                                       Try
+                                           frm.tvMain.SelectedNode = Nothing
+                                           frm.tvMain.SelectedNode = frm.tvMain.Nodes(0)
+                                       Catch ex As Exception
+                                           failure = ex
+                                       End Try
+                                       sInfo = frm.txtInfo.Text
+                                       frm.Close()
+                                   End Sub)
+        WithMainForm(sFolder, Sub(frm)
+                                  Directory.Delete(Path.Combine(sFolder, "ItemFiles"), True)
+                                  frm.mnuOldItem.PerformClick()
+                              End Sub)
+        Assert.Null(failure)
+        Assert.Equal("", sInfo)
+        Assert.Single(Ui.Messages)
+    End Sub
+
     Private Shared Sub Scroll(ByVal bar As TrackBar, ByVal value As Integer)
         bar.Value = value
         GetType(TrackBar).GetMethod("OnScroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {EventArgs.Empty})

@@ -468,7 +468,7 @@ Partial Class frmAdd
         '
         'dtpEnd
         '
-        Me.dtpEnd.CustomFormat = "yyyy-MM-dd hh:mm:ss"
+        Me.dtpEnd.CustomFormat = "yyyy-MM-dd HH:mm:ss"
         Me.dtpEnd.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpEnd.Location = New System.Drawing.Point(81, 97)
         Me.dtpEnd.Name = "dtpEnd"
@@ -478,7 +478,7 @@ Partial Class frmAdd
         '
         'dtpStart
         '
-        Me.dtpStart.CustomFormat = "yyyy-MM-dd hh:mm:ss"
+        Me.dtpStart.CustomFormat = "yyyy-MM-dd HH:mm:ss"
         Me.dtpStart.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpStart.Location = New System.Drawing.Point(81, 70)
         Me.dtpStart.Name = "dtpStart"

@@ -1,7 +1,7 @@
 Public Class frmAdd
     ''' <summary>
     ''' editStatus is "" for a new item or "EDIT" to edit the item whose ItemID is editItemID. The
-    ''' caller must set both before the form loads.
+    ''' caller must set both before the form loads. Once a new item is saved, it is edited from then on.
     ''' </summary>
     Public editStatus As String = ""
     Public editItemID As String = ""
@@ -148,7 +148,8 @@ Public Class frmAdd
             Dim childNode As Xml.XmlElement
             childNode = xmlDoc.CreateNode(Xml.XmlNodeType.Element, "ItemID", "")
             ' This GUID is the ItemID that the edit path and Load look up.
-            childNode.InnerText = System.Guid.NewGuid.ToString
+            editItemID = System.Guid.NewGuid.ToString
+            childNode.InnerText = editItemID
             mainNode.AppendChild(childNode)
 
             childNode = xmlDoc.CreateNode(Xml.XmlNodeType.Element, "Title", "")
@@ -278,6 +279,7 @@ Public Class frmAdd
         ' local save. That failure only shows a message and does not propagate, so the dialog
         ' still closes with OK.
         xmlDoc.Save("ItemFiles\XMLToDo.xml")
+        If editStatus = "" Then editStatus = "EDIT"
         '更新到服务器
         If chkSaveToWeb.Enabled = True And chkSaveToWeb.Checked = True Then
             Try
@@ -482,7 +484,7 @@ Public Class frmAdd
     Private Sub setAllLinkTarget()
         Dim blinks As HtmlElement
         For Each blinks In wb.Document.Links
-            blinks.SetAttribute("Target", "'_blank'")
+            blinks.SetAttribute("Target", "_blank")
         Next
     End Sub
 

@@ -120,7 +120,7 @@ Public Class frmOldItem
     End Sub
 
     Private Sub tvMain_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvMain.AfterSelect
-        If Not tvMain.SelectedNode Is Nothing Then
+        If Not tvMain.SelectedNode Is Nothing AndAlso IO.File.Exists(IO.Path.GetFullPath("ItemFiles\ToDoDeleted.xml")) Then
             Dim myXdoc As New XmlDataDocument
             myXdoc.XmlResolver = Nothing
             myXdoc.Load("ItemFiles\ToDoDeleted.xml")
