@@ -374,9 +374,9 @@ Public Class frmAdd
 
         Dim sb As New System.Text.StringBuilder
         sb.Append("#")
-        sb.Append(Hex(r).ToString.PadLeft(2, "0"c))
-        sb.Append(Hex(g).ToString.ToString.PadLeft(2, "0"c))
-        sb.Append(Hex(b).ToString.ToString.PadLeft(2, "0"c))
+        sb.Append(Hex(r).PadLeft(2, "0"c))
+        sb.Append(Hex(g).PadLeft(2, "0"c))
+        sb.Append(Hex(b).PadLeft(2, "0"c))
         Return sb.ToString
     End Function
 

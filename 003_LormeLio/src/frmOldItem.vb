@@ -42,7 +42,7 @@ Public Class frmOldItem
                 For Each myXmlNode As XmlNode In myXmlDoc.DocumentElement.ChildNodes
                     Dim newNode As New TreeNode
                     With newNode
-                        .Text = myXmlNode.SelectSingleNode("Title").InnerText.ToString
+                        .Text = myXmlNode.SelectSingleNode("Title").InnerText
                         .Tag = myXmlNode.SelectSingleNode("ItemID").InnerText
                     End With
 
