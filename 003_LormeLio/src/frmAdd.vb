@@ -286,7 +286,7 @@ Public Class frmAdd
                 Dim ServiceAPI As New com.lormelio.ws.UpdateItemsService()
                 strItemRaw = "<?xml version='1.0' encoding='UTF-8' ?>  <root><ToDoItem>" & strItemRaw
                 strItemRaw += "</ToDoItem></root>"
-                Dim sRet As String = ServiceAPI.UpdateItem(strItemRaw, My.Settings.RegInfo, False)
+                ServiceAPI.UpdateItem(strItemRaw, My.Settings.RegInfo, False)
             Catch ex As Exception
                 MsgBox(ex.Message & vbCrLf & "请检查您的网络是否正常！这条数据没有保存到网上。")
             End Try
