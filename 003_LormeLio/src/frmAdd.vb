@@ -527,6 +527,6 @@ Public Class frmAdd
     Private Sub txtTitle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTitle.TextChanged
         ' Shows how many characters remain of txtTitle's MaxLength of 20. For example, 5 typed
         ' characters show 15.
-        lblRemainNums.Text = 20 - txtTitle.TextLength
+        lblRemainNums.Text = txtTitle.MaxLength - txtTitle.TextLength
     End Sub
 End Class
