@@ -122,13 +122,13 @@ Public Class frmMain
     Private Sub DownloadFile(ByVal sAppName As String)
         txtDownloadLog.AppendText("开始下载文件：" + sAppName + vbNewLine)
         Dim client As New WebClient()
-        AddHandler client.DownloadFileCompleted, AddressOf DownloadFileCallback2
+        AddHandler client.DownloadFileCompleted, AddressOf DownloadFileCallback
         AddHandler client.DownloadProgressChanged, AddressOf DownloadProgressCallback
         Dim uriString As New Uri("http://www.LormeLio.com/Update/" + sAppName)
         client.DownloadFileAsync(uriString, "Update\" + sAppName)
     End Sub
 
-    Public Sub DownloadFileCallback2(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
+    Public Sub DownloadFileCallback(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
         txtDownloadLog.AppendText("----------------------" + vbNewLine)
         txtDownloadLog.AppendText("一个文件下载完成" + vbNewLine)
         bFileDownloadCompleted = True
